@@ -70,8 +70,8 @@ Public Class MainForm
         Next
 
         ''　選択ポート
-        If sPortList.Length = 0 Then
-            ' When no ports are found, COM1 is preselected.
+        If sPortList.Length = 0 OrElse Not sPortList(0).StartsWith("COM") Then
+            ' When no ports are found, or the first is not named COMn, COM1 is preselected.
             cmbCom.SelectedIndex = 0
         Else
             sCmbSelect = sPortList(0)
