@@ -1016,7 +1016,7 @@ Public Class MainForm
                         End If
                     Next
 
-                    ReDim temp(tempInteger)
+                    ReDim temp(tempInteger - 1)
                     Array.Copy(vb_recdata, tempInteger3, temp, 0, tempInteger)
                     sDevVersion = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(temp)
                     sDevVersion = sDevVersion + "分"

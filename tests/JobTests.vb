@@ -24,7 +24,7 @@ Public Class JobTests
             Assert.Equal("SENSOR01", Bench.Shown(form.lbDevName))
             Assert.Equal("Ver2.10", Bench.Shown(form.lbVersion))
             Assert.Equal("調整モード", form.lbStatus.Text)
-            Assert.Equal("12345分", Bench.Shown(form.lbUseTime))
+            Assert.Equal("12345分", form.lbUseTime.Text)
             Assert.True(form.SerialPort1.IsOpen)
             Assert.False(form.btConnect.Enabled)
             Assert.True(form.btnMechSet.Enabled)

@@ -14,9 +14,10 @@ Public Class RuleTests
 
     <Fact>
     Public Sub MeasurementModeKeepsEditingDisabled()
-        Using bench As New Bench("SENSOR01 2.10 0 120")
+        Using bench As New Bench("SENSOR01 2.10 0 0")
             bench.Connect()
             Assert.Equal("測定モード", bench.Form.lbStatus.Text)
+            Assert.Equal("分", bench.Form.lbUseTime.Text)   ' all eight digits zero
             Assert.True(bench.Form.btDisConn.Enabled)
             Assert.False(bench.Form.btnMechSet.Enabled)
             Assert.False(bench.Form.txbVoltCH1.Enabled)
