@@ -70,8 +70,8 @@ Public Class MainForm
         Next
 
         ''　選択ポート
-        If sPortList.Length = 0 OrElse Not sPortList(0).StartsWith("COM") Then
-            ' When no ports are found, or the first is not named COMn, COM1 is preselected.
+        If sPortList.Length = 0 OrElse Not sPortList(0).StartsWith("COM") OrElse Not cmbCom.Items.Contains(sPortList(0)) Then
+            ' When no ports are found, or the first is not one of COM1-COM10, COM1 is preselected.
             cmbCom.SelectedIndex = 0
         Else
             sCmbSelect = sPortList(0)
@@ -170,6 +170,7 @@ Public Class MainForm
         Else
             MsgBox("機器設定の取得に失敗しました", , "接続")
             Call ComponentInit()
+            Return
         End If
 
         For channelNo As Byte = 1 To 2
@@ -214,7 +215,8 @@ Public Class MainForm
             Return
         End If
 
-        ' Blank fields become 000 because CmdSend copies exactly 3 bytes per value.
+        ' Blank fields, the flow/DAC table included, become 000 because CmdSend and ComVCSend copy
+        ' exactly 3 bytes per value.
         If txbValueCH1.Text = "" Then
             txbValueCH1.Text = "000"
         End If
@@ -233,6 +235,11 @@ Public Class MainForm
         If txbGainCH2.Text = "" Then
             txbGainCH2.Text = "000"
         End If
+        For Each tableBox In vctrl_flow.Concat(vctrl_dac)
+            If tableBox.Text = "" Then
+                tableBox.Text = "000"
+            End If
+        Next
         ' Sent in order VA, VF, VG, then the 12 VC frames, each 100 ms apart. No replies are read,
         ' so only write failures are detected.
         CmdSend(COM_SLP, txbValueCH1.Text, txbValueCH2.Text)
@@ -297,7 +304,7 @@ Public Class MainForm
         Try
             If txbAnalogCH1.Text = "" Then
                 txbAnalogCH1.Text = "000"
-                tempInteger = 0
+                tempInteger = 2047
             Else
                 tempString = txbAnalogCH1.Text
                 If CStr(tempString(0)) = "-" Then
@@ -321,7 +328,7 @@ Public Class MainForm
             tempByte = 0
             If txbAnalogCH2.Text = "" Then
                 txbAnalogCH2.Text = "000"
-                tempInteger = 0
+                tempInteger = 2047
             Else
                 tempString = txbAnalogCH2.Text
                 If CStr(tempString(0)) = "-" Then
@@ -372,6 +379,7 @@ Public Class MainForm
     '*  Argument    :
     '************************************************************************************
     Private Sub TextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txbValueCH1.Leave,
+                                                                                            txbOffsetCH1.Leave,
                                                                                             txbGainCH1.Leave,
                                                                                             txbValueCH2.Leave,
                                                                                             txbOffsetCH2.Leave,
@@ -403,8 +411,7 @@ Public Class MainForm
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
-    Private Sub HEXTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txbOffsetCH1.Leave,
-                                                                                            txbVoltCH2.Leave,
+    Private Sub HEXTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txbVoltCH2.Leave,
                                                                                             txbVoltCH1.Leave,
                                                                                             txbDac1CH1.Leave,
                                                                                             txbDac2CH1.Leave,
@@ -645,6 +652,8 @@ Public Class MainForm
         ' Channel 1 or 2 is sent as the ASCII digit '1' or '2' (1 + 48 = 0x31).
         If ch <> 0 Then vb_senddata(3) = ch + 48
         vi_SeqNo += 1
+        ' The form takes no clicks until the reply is in, so no second exchange can start meanwhile.
+        Me.Enabled = False
         Try
             ' Each reply length counts every byte the device returns, including the 3 leading
             ' bytes the parsers skip. The loop stops after exactly this many bytes, so a count
@@ -708,8 +717,7 @@ Public Class MainForm
             If returnByte = 0 Then
                 Do While True
                     ' DoEvents is required here. Timer1 is a Windows Forms timer, so the Tick that
-                    ' ends a stalled read only fires while messages are pumped. Other handlers,
-                    ' including button clicks, can also run while a reply is awaited.
+                    ' ends a stalled read only fires while messages are pumped.
                     Application.DoEvents()
                     If SerialPort1.BytesToRead Then
                         vb_recdata(recByteCnt) = CType(SerialPort1.ReadByte, Byte)
@@ -735,8 +743,9 @@ Public Class MainForm
             returnByte = 1
         End Try
 
-        ' Stops the deadline on every path, the exception path included.
+        ' Stops the deadline and opens the form again on every path, the exception path included.
         Timer1.Enabled = False
+        Me.Enabled = True
 
         Return returnByte
 
@@ -1186,7 +1195,7 @@ Public Class MainForm
         Try
             If txbCoeff.Text = "" Then
                 txbCoeff.Text = "0001"
-                tempInteger = 0
+                tempInteger = 1
             Else
                 tempString = txbCoeff.Text
                 If CStr(tempString(0)) = "-" Then
@@ -1246,8 +1255,9 @@ Public Class MainForm
         Catch ex As Exception
             'キャッチした例外の表示
             MsgBox("数値ではありません", , "エラー")
-            txbAnalogCH1.Text = "000"
-            txbAnalogCH2.Text = "000"
+            txbCoeff.Text = "0001"
+            txbSection.Text = "000"
+            txbOffset.Text = "000"
         End Try
     End Sub
 

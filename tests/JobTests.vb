@@ -64,10 +64,19 @@ Public Class JobTests
             Dim form = bench.Form
             Dim fields = SettingFields(form)
             fields.ForEach(Sub(box) box.Text = "")
+            ' A click on another button while the reply is awaited must not start a second exchange.
+            Dim clickMeanwhile As New Timer With {.Interval = 1}
+            AddHandler clickMeanwhile.Tick, Sub()
+                                                clickMeanwhile.Stop()
+                                                form.btnTimeget.PerformClick()
+                                            End Sub
+            clickMeanwhile.Start()
             form.btnMachSetGet.PerformClick()
             Assert.All(fields, Sub(box) Assert.Equal("000", Bench.Shown(box)))
             Assert.Equal(1, bench.Frames("GD").Count)
             Assert.Equal({"GC<02>1", "GC<03>2"}, bench.Frames("GC"))
+            Assert.Empty(bench.Frames("GT"))
+            Assert.Empty(bench.Messages)
         End Using
     End Sub
 

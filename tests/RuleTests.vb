@@ -49,6 +49,12 @@ Public Class RuleTests
             Assert.Equal({"エラー: 数値ではありません"}, bench.Messages)
             Assert.Equal({"000", "000"}, {form.txbAnalogCH1.Text, form.txbAnalogCH2.Text})
             Assert.Equal(2, bench.Frames("VH").Count)
+            ' Blank fields are sent as a typed 000 is, the midpoint 7FF.
+            form.txbAnalogCH1.Text = ""
+            form.txbAnalogCH2.Text = ""
+            form.btnAnalogSet.PerformClick()
+            Bench.WaitFor(Function() bench.Frames("VH").Count = 3)
+            Assert.Equal("VH7FF7FF1", bench.LastFrame("VH"))
         End Using
     End Sub
 
@@ -70,6 +76,13 @@ Public Class RuleTests
             form.btnCorrect.PerformClick()
             Bench.WaitFor(Function() bench.Frames("VI").Count = 2)
             Assert.Equal("VI0001+005-007", bench.LastFrame("VI"))
+            ' A blank slope is shown and sent as 0001, a blank intercept as +000.
+            form.txbCoeff.Text = ""
+            form.txbSection.Text = ""
+            form.btnCorrect.PerformClick()
+            Bench.WaitFor(Function() bench.Frames("VI").Count = 3)
+            Assert.Equal("VI0001+000-007", bench.LastFrame("VI"))
+            Assert.Equal("0001", form.txbCoeff.Text)
         End Using
     End Sub
 
@@ -86,12 +99,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub BlankValueFieldsAreSentAs000()
+    Public Sub BlankValueAndTableFieldsAreSentAs000()
         Using bench As New Bench()
             bench.Connect()
             bench.Form.btnMechSet.PerformClick()
             Assert.Equal({"VA000000", "VF000000", "VG000000"}, {bench.LastFrame("VA"), bench.LastFrame("VF"), bench.LastFrame("VG")})
             Assert.Equal("000", bench.Form.txbGainCH2.Text)
+            Bench.WaitFor(Function() bench.Frames("VC").Count = 12)
+            Assert.Equal("VC26000000", bench.LastFrame("VC"))
+            Assert.Equal("000", bench.Form.txbDac6CH2.Text)
+            Assert.Empty(bench.Messages)
+            Assert.True(bench.Form.SerialPort1.IsOpen)
         End Using
     End Sub
 
