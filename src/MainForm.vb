@@ -49,7 +49,7 @@ Public Class MainForm
 
         Dim sPortList(9) As String
         Dim sCmbSelect As String
-        Dim tempInt As Integer
+        Dim portIndex As Integer
         Call ComponentInit()
 
         vi_SeqNo = 0                            '' シーケンス番号
@@ -65,8 +65,8 @@ Public Class MainForm
 
         '' サポートポートをリストに追加
         cmbCom.MaxDropDownItems = 10
-        For tempInt = 0 To 9
-            cmbCom.Items.Add("COM" & (tempInt + 1).ToString("D"))
+        For portIndex = 0 To 9
+            cmbCom.Items.Add("COM" & (portIndex + 1).ToString("D"))
         Next
 
         ''　選択ポート
@@ -138,7 +138,7 @@ Public Class MainForm
         ' flow/DAC table. Fields are shown as the raw 3-byte text received.
         Dim recdata() As Byte
         Dim resultByte As Byte
-        Dim tempInt As Byte
+        Dim pointIndex As Byte
 
         If Not SerialPort1.IsOpen Then
             MsgBox("接続されていません", , "接続")
@@ -177,17 +177,17 @@ Public Class MainForm
             resultByte = CmdSendRec(COM_DACGET, channelNo)
 
             If resultByte = 0 Then
-                For tempInt = 0 To 5
+                For pointIndex = 0 To 5
                     '' Flow取得
                     ReDim recdata(3)
                     ' In each 6-byte pair the flow comes first (3 + 6i) and the DAC follows (6 +
                     ' 6i), so the sixth DAC ends at byte 38.
-                    Array.Copy(vb_recdata, 3 + (tempInt * 6), recdata, 0, 3)
-                    vctrl_flow(tempInt + ((channelNo - 1) * 6)).Text = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
+                    Array.Copy(vb_recdata, 3 + (pointIndex * 6), recdata, 0, 3)
+                    vctrl_flow(pointIndex + ((channelNo - 1) * 6)).Text = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
                     '' DAC取得
                     ReDim recdata(3)
-                    Array.Copy(vb_recdata, 6 + (tempInt * 6), recdata, 0, 3)
-                    vctrl_dac(tempInt + ((channelNo - 1) * 6)).Text = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
+                    Array.Copy(vb_recdata, 6 + (pointIndex * 6), recdata, 0, 3)
+                    vctrl_dac(pointIndex + ((channelNo - 1) * 6)).Text = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
 
                 Next
             Else
@@ -289,12 +289,12 @@ Public Class MainForm
         ' Reads each analog field as hex with an optional leading '-', magnitude 0-FFF, and sends
         ' value / 2 + 2047 as 3 hex digits. For example, '000' → 7FF, '100' → 87F, 'FFE' → FFE,
         ' '-FFE' → 000.
-        Dim tempInteger As Integer
+        Dim number As Integer
         Dim CH1Hex As String
         Dim CH2Hex As String
-        Dim tempString As String
-        Dim tempByte As Byte
-        tempByte = 0
+        Dim entry As String
+        Dim negativeFlag As Byte
+        negativeFlag = 0
         If Not SerialPort1.IsOpen Then
             MsgBox("接続されていません", , "接続")
             Call ComponentInit()
@@ -304,46 +304,46 @@ Public Class MainForm
         Try
             If txbAnalogCH1.Text = "" Then
                 txbAnalogCH1.Text = "000"
-                tempInteger = 2047
+                number = 2047
             Else
-                tempString = txbAnalogCH1.Text
-                If CStr(tempString(0)) = "-" Then
-                    tempString = Microsoft.VisualBasic.Right(tempString, tempString.Length - 1)
-                    tempByte = 1
+                entry = txbAnalogCH1.Text
+                If CStr(entry(0)) = "-" Then
+                    entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
+                    negativeFlag = 1
                 End If
-                tempInteger = Convert.ToInt32(tempString, 16)
+                number = Convert.ToInt32(entry, 16)
                 ' A magnitude above FFF falls back to 000, which then maps to the midpoint 7FF
                 ' whatever the sign.
-                If tempInteger > 4095 Then
+                If number > 4095 Then
                     txbAnalogCH1.Text = "000"
-                    tempInteger = 0
+                    number = 0
                 End If
-                If tempByte = 1 Then tempInteger = tempInteger * -1
+                If negativeFlag = 1 Then number = number * -1
                 ' The Double from '/' is rounded to even when stored in the Integer. For example,
                 ' 1 → 2047.5 → 2048 and FFF → 4094.5 → 4094.
-                tempInteger = (tempInteger / 2) + 2047
+                number = (number / 2) + 2047
             End If
-            CH1Hex = String.Format("{0:X3}", tempInteger)
+            CH1Hex = String.Format("{0:X3}", number)
             ' The sign flag must be cleared here, or a negative CH1 would also negate CH2.
-            tempByte = 0
+            negativeFlag = 0
             If txbAnalogCH2.Text = "" Then
                 txbAnalogCH2.Text = "000"
-                tempInteger = 2047
+                number = 2047
             Else
-                tempString = txbAnalogCH2.Text
-                If CStr(tempString(0)) = "-" Then
-                    tempString = Microsoft.VisualBasic.Right(tempString, tempString.Length - 1)
-                    tempByte = 1
+                entry = txbAnalogCH2.Text
+                If CStr(entry(0)) = "-" Then
+                    entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
+                    negativeFlag = 1
                 End If
-                tempInteger = Convert.ToInt32(tempString, 16)
-                If tempInteger > 4095 Then
+                number = Convert.ToInt32(entry, 16)
+                If number > 4095 Then
                     txbAnalogCH2.Text = "000"
-                    tempInteger = 0
+                    number = 0
                 End If
-                If tempByte = 1 Then tempInteger = tempInteger * -1
-                tempInteger = (tempInteger / 2) + 2047
+                If negativeFlag = 1 Then number = number * -1
+                number = (number / 2) + 2047
             End If
-            CH2Hex = String.Format("{0:X3}", tempInteger)
+            CH2Hex = String.Format("{0:X3}", number)
             Dim AnalogSW = chbAnalogSW.Checked
             ComVHSend(COM_ANA, CH1Hex, CH2Hex, AnalogSW)
 
@@ -387,14 +387,14 @@ Public Class MainForm
 
         ' Normalises decimal fields to 3 digits, e.g. '7' → '007'. A blank field becomes 000, and
         ' a non-number is reset to 000 after a message.
-        Dim tempInteger As Integer
+        Dim number As Integer
         Dim thisTextBox = CType(sender, TextBox)
         Try
             If thisTextBox.Text = "" Then
                 thisTextBox.Text = "000"
             Else
-                tempInteger = Int32.Parse(thisTextBox.Text)
-                thisTextBox.Text = tempInteger.ToString("000")
+                number = Int32.Parse(thisTextBox.Text)
+                thisTextBox.Text = number.ToString("000")
             End If
 
         Catch ex As Exception
@@ -439,7 +439,7 @@ Public Class MainForm
                                                                                             txbFlow5CH2.Leave
         ' Pads short hex entries to 3 upper-case digits, e.g. 'a' → '00A'. Text already 3
         ' characters long is kept exactly as typed.
-        Dim tempInteger As Integer
+        Dim number As Integer
         Dim thisTextBox = CType(sender, TextBox)
 
         Try
@@ -447,8 +447,8 @@ Public Class MainForm
                 thisTextBox.Text = "000"
             Else
                 If thisTextBox.Text.Length < 3 Then
-                    tempInteger = Convert.ToInt32(thisTextBox.Text, 16)
-                    thisTextBox.Text = String.Format("{0:X3}", tempInteger)
+                    number = Convert.ToInt32(thisTextBox.Text, 16)
+                    thisTextBox.Text = String.Format("{0:X3}", number)
                 End If
             End If
 
@@ -472,24 +472,24 @@ Public Class MainForm
 
         ' Like the hex check, but keeps a leading '-', e.g. '-a' → '-00A'. Entries of every length
         ' are parsed and rewritten here.
-        Dim tempInteger As Integer
+        Dim number As Integer
         Dim thisTextBox = CType(sender, TextBox)
-        Dim tempString As String
-        Dim flg As Byte
-        flg = 0
+        Dim entry As String
+        Dim negativeFlag As Byte
+        negativeFlag = 0
 
         Try
             If thisTextBox.Text = "" Then
                 thisTextBox.Text = "000"
             Else
-                tempString = thisTextBox.Text
-                If CStr(tempString(0)) = "-" Then
-                    tempString = Microsoft.VisualBasic.Right(tempString, tempString.Length - 1)
-                    flg = 1
+                entry = thisTextBox.Text
+                If CStr(entry(0)) = "-" Then
+                    entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
+                    negativeFlag = 1
                 End If
-                tempInteger = Convert.ToInt32(tempString, 16)
-                thisTextBox.Text = String.Format("{0:X3}", tempInteger)
-                If flg = 1 Then thisTextBox.Text = "-" & thisTextBox.Text
+                number = Convert.ToInt32(entry, 16)
+                thisTextBox.Text = String.Format("{0:X3}", number)
+                If negativeFlag = 1 Then thisTextBox.Text = "-" & thisTextBox.Text
 
             End If
         Catch ex As Exception
@@ -782,10 +782,10 @@ Public Class MainForm
             Case COM_VLT, COM_GAIN, COM_SLP, COM_OFS
 
                 sendByteSize = 8
-                Dim tempByte As Byte() = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(ch1)
-                Array.Copy(tempByte, 0, vb_senddata, 2, 3)
-                tempByte = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(ch2)
-                Array.Copy(tempByte, 0, vb_senddata, 5, 3)
+                Dim byteCh As Byte() = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(ch1)
+                Array.Copy(byteCh, 0, vb_senddata, 2, 3)
+                byteCh = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(ch2)
+                Array.Copy(byteCh, 0, vb_senddata, 5, 3)
 
             Case Else
                 returnByte = 1
@@ -819,20 +819,20 @@ Public Class MainForm
         ' '1'-'6', 3 bytes of flow, 3 bytes of DAC. With the 100 ms gaps the table takes at least
         ' 1.2 s. A failure stops at that frame and resets the form, and earlier frames stay sent.
         Try
-            Dim tempByte As Byte
-            For tempByte2 As Byte = 0 To 1
-                For tempByte = 0 To 5
+            Dim pointIndex As Byte
+            For channelIndex As Byte = 0 To 1
+                For pointIndex = 0 To 5
                     ReDim vb_senddata(9)
                     Dim byteCommand() As Byte = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(COM_DAC)
                     Array.Copy(byteCommand, 0, vb_senddata, 0, 2)
                     ' The loop indices are 0-based, so adding 49 gives '1' for the first channel
                     ' and the first point.
-                    vb_senddata(2) = tempByte2 + 49 'Hex31
-                    vb_senddata(3) = tempByte + 49 'Hex31
+                    vb_senddata(2) = channelIndex + 49 'Hex31
+                    vb_senddata(3) = pointIndex + 49 'Hex31
                     '' 流量値
-                    Dim byteData() As Byte = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(vctrl_flow(tempByte + (tempByte2 * 6)).Text)
+                    Dim byteData() As Byte = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(vctrl_flow(pointIndex + (channelIndex * 6)).Text)
                     Array.Copy(byteData, 0, vb_senddata, 4, 3)
-                    byteData = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(vctrl_dac(tempByte + (tempByte2 * 6)).Text)
+                    byteData = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(vctrl_dac(pointIndex + (channelIndex * 6)).Text)
                     Array.Copy(byteData, 0, vb_senddata, 7, 3)
                     SerialPort1.Write(vb_senddata, 0, 10)
                     Call wait(100)
@@ -901,13 +901,13 @@ Public Class MainForm
     '';''                     1:ERROR
     '';''   Argument        :
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-    Private Function ComVISend(ByVal command As String, ByVal str1 As String,
-                               ByVal str2 As String, ByVal str3 As String,
-                               ByVal sign1 As Boolean, ByVal sign2 As Boolean) As Byte
+    Private Function ComVISend(ByVal command As String, ByVal coeff4 As String,
+                               ByVal section3 As String, ByVal offset3 As String,
+                               ByVal sectionSign As Boolean, ByVal offsetSign As Boolean) As Byte
 
-        ' VI frame of 14 bytes: 2 letters, 4-digit coefficient at 2-5, sign at 6, str2 digits at
-        ' 7-9, sign at 10, str3 digits at 11-13. A True flag sends '-' (45) and False sends '+'
-        ' (43). str1 needs 4 bytes; str2 and str3 need at least 3.
+        ' VI frame of 14 bytes: 2 letters, the 4-digit slope at 2-5, the intercept's sign at 6 and
+        ' digits at 7-9, the offset's sign at 10 and digits at 11-13. A True sign sends '-' (45) and
+        ' False sends '+' (43). coeff4 needs 4 bytes; section3 and offset3 need at least 3.
         Dim sendByteSize As Integer
         Dim returnByte As Byte = 0
         ReDim vb_senddata(14)
@@ -915,18 +915,18 @@ Public Class MainForm
         Array.Copy(byteCommand, 0, vb_senddata, 0, 2)
 
         sendByteSize = 14
-        Dim byteCh As Byte() = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(str1)
+        Dim byteCh As Byte() = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(coeff4)
         Array.Copy(byteCh, 0, vb_senddata, 2, 4)
-        byteCh = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(str2)
+        byteCh = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(section3)
         Array.Copy(byteCh, 0, vb_senddata, 7, 3)
-        byteCh = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(str3)
+        byteCh = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(offset3)
         Array.Copy(byteCh, 0, vb_senddata, 11, 3)
-        If sign1 Then
+        If sectionSign Then
             vb_senddata(6) = 45
         Else
             vb_senddata(6) = 43
         End If
-        If sign2 Then
+        If offsetSign Then
             vb_senddata(10) = 45
         Else
             vb_senddata(10) = 43
@@ -961,48 +961,48 @@ Public Class MainForm
         ' already open port is reused. Returns 0 on success, and 1 when the query fails or
         ' anything throws; the caller then resets the form and closes the port.
         Dim sComNo As String = "COM" & (comNo + 1).ToString("D")
-        Dim sDevCompany As String
+        Dim sDevMode As String
         Dim sDevName As String
         Dim sDevVersion As String
-        Dim temp() As Byte 'テンポラリー変数
-        Dim tempInteger As Integer
-        Dim tempInteger2 As Integer
-        Dim tempInteger3 As Integer
-        Dim tempByte As Byte = 0
+        Dim recdata() As Byte 'テンポラリー変数
+        Dim useTimeDigits As Integer
+        Dim digitIndex As Integer
+        Dim useTimeStart As Integer
+        Dim resultByte As Byte = 0
 
         Try
             '' ポートがすでに開かれていないことを確認
             If Not SerialPort1.IsOpen Then
                 SerialPort1.PortName = sComNo
                 SerialPort1.Open()
-                tempByte = 0
+                resultByte = 0
             End If
 
             '' デバイス情報取得
-            If tempByte = 0 Then
-                tempByte = CmdSendRec(COM_INFOGET, 0)
+            If resultByte = 0 Then
+                resultByte = CmdSendRec(COM_INFOGET, 0)
 
                 '' デバイス情報取得 受信データ分解してテキストボックスに格納
-                If tempByte = 0 Then
+                If resultByte = 0 Then
                     '' デバイス名
-                    ReDim temp(8)
-                    Array.Copy(vb_recdata, 3, temp, 0, 8)
-                    sDevName = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(temp)
+                    ReDim recdata(8)
+                    Array.Copy(vb_recdata, 3, recdata, 0, 8)
+                    sDevName = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
                     lbDevName.Text = sDevName
                     '' ファームウェアバージョン
-                    ReDim temp(4)
-                    Array.Copy(vb_recdata, 11, temp, 0, 4)
-                    sDevVersion = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(temp)
+                    ReDim recdata(4)
+                    Array.Copy(vb_recdata, 11, recdata, 0, 4)
+                    sDevVersion = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
                     lbVersion.Text = "Ver" + sDevVersion
 
                     '' status(Mode)
-                    ReDim temp(1)
-                    Array.Copy(vb_recdata, 15, temp, 0, 1)
-                    sDevCompany = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(temp)
+                    ReDim recdata(1)
+                    Array.Copy(vb_recdata, 15, recdata, 0, 1)
+                    sDevMode = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
                     ' The mode byte must be a decimal digit, otherwise parsing throws and the
                     ' connect fails. 0 is shown as measurement mode and any other digit as
                     ' adjustment mode, but Connected enables editing only for 1.
-                    vb_status = Int32.Parse(sDevCompany)
+                    vb_status = Int32.Parse(sDevMode)
                     If vb_status = 0 Then
                         lbStatus.Text = "測定モード"
                     Else
@@ -1011,23 +1011,23 @@ Public Class MainForm
 
 
                     '' 使用時間 値が入っているデータを探す
-                    tempInteger3 = 16
+                    useTimeStart = 16
                     ' Skips leading '0' characters of the 8-digit use time. For example,
                     ' '00012345' → start 19, length 5 → '12345'.
-                    tempInteger = 8
-                    For tempInteger2 = 0 To 7
-                        ' (tempInteger3)バイト目は0か？？「ddddddd」
-                        If vb_recdata(tempInteger3) = &H30 Then
-                            tempInteger3 = tempInteger3 + 1
-                            tempInteger = tempInteger - 1
+                    useTimeDigits = 8
+                    For digitIndex = 0 To 7
+                        ' (useTimeStart)バイト目は0か？？「ddddddd」
+                        If vb_recdata(useTimeStart) = &H30 Then
+                            useTimeStart = useTimeStart + 1
+                            useTimeDigits = useTimeDigits - 1
                         Else
                             Exit For
                         End If
                     Next
 
-                    ReDim temp(tempInteger - 1)
-                    Array.Copy(vb_recdata, tempInteger3, temp, 0, tempInteger)
-                    sDevVersion = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(temp)
+                    ReDim recdata(useTimeDigits - 1)
+                    Array.Copy(vb_recdata, useTimeStart, recdata, 0, useTimeDigits)
+                    sDevVersion = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
                     sDevVersion = sDevVersion + "分"
                     lbUseTime.Text = sDevVersion
 
@@ -1041,10 +1041,10 @@ Public Class MainForm
 
         Catch ex As Exception
             MsgBox("接続に失敗しました", , "接続")
-            tempByte = 1
+            resultByte = 1
         End Try
 
-        Return tempByte
+        Return resultByte
 
     End Function
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -1125,10 +1125,10 @@ Public Class MainForm
         ' leaves the pickers unchanged.
         Dim recdata() As Byte
         Dim resultByte As Byte
-        Dim tempString As String
+        Dim timeDigits As String
         Dim calendar As String
-        Dim isWriteEnabled As Boolean
-        Dim buf As Date
+        Dim isValidDate As Boolean
+        Dim deviceTime As Date
 
         ' スマートデバイスのシステム時刻を読み込む
         resultByte = CmdSendRec(COM_GETTIM, 0)
@@ -1136,9 +1136,9 @@ Public Class MainForm
             ' 機器の時刻を読み込み、デバイスの時刻をフォームに反映する
             ReDim recdata(11)
             Array.Copy(vb_recdata, 3, recdata, 0, 12)
-            tempString = "20"
-            tempString = tempString + System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
-            calendar = tempString
+            timeDigits = "20"
+            timeDigits = timeDigits + System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
+            calendar = timeDigits
             ' Separators are inserted from the right so the earlier positions stay valid.
             ' '20yyMMddHHmmss' becomes 'yyyy/MM/dd HH:mm:ss' for the IsDate check.
             calendar = calendar.Insert(12, ":")
@@ -1149,13 +1149,13 @@ Public Class MainForm
             '' お日時が本当のお日時かどうかをチェック！
             '４文字と６文字の時刻を挿入してIsDateを呼ぶ
             '' IsDate でカレンダー上のお日時+時間かどうか確認する？？
-            isWriteEnabled = IsDate(calendar)
-            If isWriteEnabled Then
+            isValidDate = IsDate(calendar)
+            If isValidDate Then
                 ' Parsed from the string without separators, which is the form the exact pattern
                 ' expects.
-                buf = Date.ParseExact(tempString, "yyyyMMddHHmmss", Nothing)
-                dtpYmd.Value = buf
-                dtpHm.Value = buf
+                deviceTime = Date.ParseExact(timeDigits, "yyyyMMddHHmmss", Nothing)
+                dtpYmd.Value = deviceTime
+                dtpHm.Value = deviceTime
             Else
                 MsgBox("日時が異常です。再設定してください。", , "エラー")
             End If
@@ -1177,15 +1177,15 @@ Public Class MainForm
         ' Sends VI with the slope (傾き) as 4 decimal digits 0000-1999, and the intercept (切片) and
         ' offset as 3 decimal digits 000-999, each with a separate sign. Larger magnitudes are
         ' clamped and written back, e.g. slope 2500 → 1999, offset 1200 → 999.
-        Dim tempInteger As Integer
+        Dim number As Integer
         Dim coeff4 As String
         Dim section3 As String
         Dim offset3 As String
-        Dim tempString As String
-        Dim tempByte As Byte
+        Dim entry As String
+        Dim negativeFlag As Byte
         Dim sectionSign As Boolean
         Dim offsetSign As Boolean
-        tempByte = 0
+        negativeFlag = 0
         If Not SerialPort1.IsOpen Then
             MsgBox("接続されていません", , "接続")
             Call ComponentInit()
@@ -1195,61 +1195,61 @@ Public Class MainForm
         Try
             If txbCoeff.Text = "" Then
                 txbCoeff.Text = "0001"
-                tempInteger = 1
+                number = 1
             Else
-                tempString = txbCoeff.Text
-                If CStr(tempString(0)) = "-" Then
+                entry = txbCoeff.Text
+                If CStr(entry(0)) = "-" Then
                     ' A negative slope is replaced by 0001, not by its magnitude.
-                    tempString = "0001"
+                    entry = "0001"
                 End If
-                tempInteger = Int32.Parse(tempString)
-                If tempInteger > 1999 Then
+                number = Int32.Parse(entry)
+                If number > 1999 Then
                     txbCoeff.Text = "1999"
-                    tempInteger = 1999
+                    number = 1999
                 End If
             End If
-            coeff4 = tempInteger.ToString("D4")
+            coeff4 = number.ToString("D4")
             '最低値設定
             If txbSection.Text = "" Then
                 txbSection.Text = "000"
-                tempInteger = 0
+                number = 0
             Else
-                tempString = txbSection.Text
-                If CStr(tempString(0)) = "-" Then
-                    tempString = Microsoft.VisualBasic.Right(tempString, tempString.Length - 1)
-                    tempByte = 1
+                entry = txbSection.Text
+                If CStr(entry(0)) = "-" Then
+                    entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
+                    negativeFlag = 1
                 End If
-                tempInteger = Int32.Parse(tempString)
-                If tempInteger > 999 Then
+                number = Int32.Parse(entry)
+                If number > 999 Then
                     txbSection.Text = "999"
-                    If tempByte = 1 Then txbSection.Text = "-999"
-                    tempInteger = 999
+                    If negativeFlag = 1 Then txbSection.Text = "-999"
+                    number = 999
                 End If
                 sectionSign = False
-                If tempByte = 1 Then sectionSign = 1
+                If negativeFlag = 1 Then sectionSign = 1
             End If
-            section3 = tempInteger.ToString("D3")
+            section3 = number.ToString("D3")
             ' Cleared so that a negative intercept does not pass its sign on to the offset.
-            tempByte = 0
+            negativeFlag = 0
             If txbOffset.Text = "" Then
                 txbOffset.Text = "000"
-                tempInteger = 0
+                number = 0
             Else
-                tempString = txbOffset.Text
-                If CStr(tempString(0)) = "-" Then
-                    tempString = Microsoft.VisualBasic.Right(tempString, tempString.Length - 1)
-                    tempByte = 1
+                entry = txbOffset.Text
+                If CStr(entry(0)) = "-" Then
+                    entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
+                    negativeFlag = 1
                 End If
-                tempInteger = Int32.Parse(tempString)
-                If tempInteger > 999 Then
+                number = Int32.Parse(entry)
+                If number > 999 Then
                     txbOffset.Text = "999"
-                    If tempByte = 1 Then txbOffset.Text = "-999"
-                    tempInteger = 999
+                    If negativeFlag = 1 Then txbOffset.Text = "-999"
+                    number = 999
                 End If
                 offsetSign = False
-                If tempByte = 1 Then offsetSign = 1
+                If negativeFlag = 1 Then offsetSign = 1
             End If
-            offset3 = tempInteger.ToString("D3")
+            offset3 = number.ToString("D3")
             ComVISend(COM_ANC, coeff4, section3, offset3, sectionSign, offsetSign)
 
         Catch ex As Exception
