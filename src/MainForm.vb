@@ -307,7 +307,7 @@ Public Class MainForm
                 number = 2047
             Else
                 entry = txbAnalogCH1.Text
-                If CStr(entry(0)) = "-" Then
+                If entry(0) = "-"c Then
                     entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
                     negativeFlag = 1
                 End If
@@ -331,7 +331,7 @@ Public Class MainForm
                 number = 2047
             Else
                 entry = txbAnalogCH2.Text
-                If CStr(entry(0)) = "-" Then
+                If entry(0) = "-"c Then
                     entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
                     negativeFlag = 1
                 End If
@@ -344,8 +344,7 @@ Public Class MainForm
                 number = (number / 2) + 2047
             End If
             CH2Hex = String.Format("{0:X3}", number)
-            Dim AnalogSW = chbAnalogSW.Checked
-            ComVHSend(COM_ANA, CH1Hex, CH2Hex, AnalogSW)
+            ComVHSend(COM_ANA, CH1Hex, CH2Hex, chbAnalogSW.Checked)
 
         Catch ex As Exception
             'キャッチした例外の表示
@@ -483,7 +482,7 @@ Public Class MainForm
                 thisTextBox.Text = "000"
             Else
                 entry = thisTextBox.Text
-                If CStr(entry(0)) = "-" Then
+                If entry(0) = "-"c Then
                     entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
                     negativeFlag = 1
                 End If
@@ -1027,9 +1026,7 @@ Public Class MainForm
 
                     ReDim recdata(useTimeDigits - 1)
                     Array.Copy(vb_recdata, useTimeStart, recdata, 0, useTimeDigits)
-                    sDevVersion = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
-                    sDevVersion = sDevVersion + "分"
-                    lbUseTime.Text = sDevVersion
+                    lbUseTime.Text = System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata) + "分"
 
 
                     Call Connected()
@@ -1091,8 +1088,6 @@ Public Class MainForm
 
         ' Sends the 14-byte frame 'VT' + yyMMdd from dtpYmd + HHmm from dtpHm + '00'. Seconds
         ' always go out as 00, and no reply is read.
-        Dim resultByte As Byte
-        ReDim vb_senddata(14)
         Dim TimeCommand As String = COM_TIM
 
         TimeCommand = TimeCommand & Format(dtpYmd.Value, "yyMMdd")
@@ -1100,12 +1095,9 @@ Public Class MainForm
         vb_senddata = System.Text.Encoding.GetEncoding("Shift_JIS").GetBytes(TimeCommand)
 
         Try
-            If resultByte = 0 Then
-                SerialPort1.Write(vb_senddata, 0, 14)
-            End If
+            SerialPort1.Write(vb_senddata, 0, 14)
         Catch ex As Exception
             '例外が起きたときの処理
-            resultByte = 1
             MsgBox("コマンド送信に失敗しました", , "接続")
             Call ComponentInit()
         End Try
@@ -1136,8 +1128,7 @@ Public Class MainForm
             ' 機器の時刻を読み込み、デバイスの時刻をフォームに反映する
             ReDim recdata(11)
             Array.Copy(vb_recdata, 3, recdata, 0, 12)
-            timeDigits = "20"
-            timeDigits = timeDigits + System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
+            timeDigits = "20" + System.Text.Encoding.GetEncoding("Shift_JIS").GetString(recdata)
             calendar = timeDigits
             ' Separators are inserted from the right so the earlier positions stay valid.
             ' '20yyMMddHHmmss' becomes 'yyyy/MM/dd HH:mm:ss' for the IsDate check.
@@ -1198,7 +1189,7 @@ Public Class MainForm
                 number = 1
             Else
                 entry = txbCoeff.Text
-                If CStr(entry(0)) = "-" Then
+                If entry(0) = "-"c Then
                     ' A negative slope is replaced by 0001, not by its magnitude.
                     entry = "0001"
                 End If
@@ -1215,7 +1206,7 @@ Public Class MainForm
                 number = 0
             Else
                 entry = txbSection.Text
-                If CStr(entry(0)) = "-" Then
+                If entry(0) = "-"c Then
                     entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
                     negativeFlag = 1
                 End If
@@ -1226,7 +1217,7 @@ Public Class MainForm
                     number = 999
                 End If
                 sectionSign = False
-                If negativeFlag = 1 Then sectionSign = 1
+                If negativeFlag = 1 Then sectionSign = True
             End If
             section3 = number.ToString("D3")
             ' Cleared so that a negative intercept does not pass its sign on to the offset.
@@ -1236,7 +1227,7 @@ Public Class MainForm
                 number = 0
             Else
                 entry = txbOffset.Text
-                If CStr(entry(0)) = "-" Then
+                If entry(0) = "-"c Then
                     entry = Microsoft.VisualBasic.Right(entry, entry.Length - 1)
                     negativeFlag = 1
                 End If
@@ -1247,7 +1238,7 @@ Public Class MainForm
                     number = 999
                 End If
                 offsetSign = False
-                If negativeFlag = 1 Then offsetSign = 1
+                If negativeFlag = 1 Then offsetSign = True
             End If
             offset3 = number.ToString("D3")
             ComVISend(COM_ANC, coeff4, section3, offset3, sectionSign, offsetSign)
