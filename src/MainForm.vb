@@ -18,7 +18,7 @@ Public Class MainForm
     Private Const COM_MODE As String = "ET"    '' Mode
     Private Const COM_INIT As String = "EU"    '' Initial
     Private Const COM_INFOGET As String = "GA" '' READ INFO
-    Private Const COM_DACGET As String = "GC" '' READ STATUS
+    Private Const COM_DACGET As String = "GC" '' READ DAC
     Private Const COM_CONDGET As String = "GD"  '' READ Coeff
     Private Const COM_GETTIM As String = "GT"
 
@@ -97,8 +97,7 @@ Public Class MainForm
 
     '************************************************************************************
     '*  Subroutine  : btConnect_Click
-    '*  ActionName  : 「接続」ボタン（btConnect）を消したときの処理
-    '*              : 「接続」ボタン（btConnect）を消したときの処理
+    '*  ActionName  : 「接続」ボタン（btConnect）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
@@ -115,8 +114,7 @@ Public Class MainForm
 
     '************************************************************************************
     '*  Subroutine  : btDisConn_Click
-    '*  ActionName  : 「切断」ボタン（btDisConn）を消したときの処理
-    '*              : 「切断」ボタン（btDisConn）を消したときの処理
+    '*  ActionName  : 「切断」ボタン（btDisConn）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
@@ -128,8 +126,7 @@ Public Class MainForm
 
     '************************************************************************************
     '*  Subroutine  : btnMachSetGet_Click
-    '*  ActionName  : 「取得」ボタン（btnMachSetGet）を消したときの処理
-    '*              : 「取得」ボタン（btnMachSetGet）を消したときの処理
+    '*  ActionName  : 「取得」ボタン（btnMachSetGet）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
@@ -203,8 +200,7 @@ Public Class MainForm
 
     '************************************************************************************
     '*  Subroutine  : btnMechSet_Click
-    '*  ActionName  : 「設定」ボタン（btnMechSet）を消したときの処理
-    '*              : 「設定」ボタン（btnMechSet）を消したときの処理
+    '*  ActionName  : 「設定」ボタン（btnMechSet）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
@@ -253,8 +249,7 @@ Public Class MainForm
     End Sub
     '************************************************************************************
     '*  Subroutine  : btnVoltSet_Click
-    '*  ActionName  : 「設定」ボタン（btnVoltSet）を消したときの処理
-    '*              : 「設定」ボタン（btnVoltSet）を消したときの処理
+    '*  ActionName  : 「設定」ボタン（btnVoltSet）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
@@ -279,8 +274,7 @@ Public Class MainForm
 
     '************************************************************************************
     '*  Subroutine  : btnAnalogSet_Click
-    '*  ActionName  : 「設定」ボタン（btnAnalogSet）を消したときの処理
-    '*  ActionName  : 「設定」ボタン（btnAnalogSet）を消したときの処理
+    '*  ActionName  : 「設定」ボタン（btnAnalogSet）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
@@ -356,7 +350,7 @@ Public Class MainForm
 
     '************************************************************************************
     '*  Subroutine  : btEnd_Click
-    '*  ActionName  : ボタン「btEnd」を消したときの処理
+    '*  ActionName  : ボタン「btEnd」を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     '************************************************************************************
@@ -460,7 +454,7 @@ Public Class MainForm
 
     End Sub
     '************************************************************************************
-    '*  Subroutine  : HEX_PLMN_TextBox_Leave
+    '*  Subroutine  : HEX_PlMnTextBox_Leave
     '*  ActionName  : TextBoxのフォーカスが外れたときに値をチェックする
     '*              : "HEX"で始まる正負HEX切捨ての値で値をチェックする
     '*  Date        : 4/11/01
@@ -598,7 +592,7 @@ Public Class MainForm
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     '';''
     '';''  Event     :  SerialPort1_ErrorReceived
-    '';''  ActionName  　:　データ受信エラー　エラーフラグをおま
+    '';''  ActionName  　:　データ受信エラー　エラーフラグを立てる
     '';''  Date          :  20140502
     '';''
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -946,8 +940,8 @@ Public Class MainForm
     End Function
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     '';''
-    '';''　Function    :  Serial_Connect
-    '';''　Action NAME : 「コネクト」ボタン（Button1）が押されたときの処理
+    '';''　Function    :  SerialConnect
+    '';''　Action NAME : 「接続」ボタン（btConnect）が押されたときの処理
     '';''　Date        :  20140502
     '';''
     '';''   Ret value       :  0:Connect 成功
@@ -1015,7 +1009,7 @@ Public Class MainForm
                     ' '00012345' → start 19, length 5 → '12345'.
                     useTimeDigits = 8
                     For digitIndex = 0 To 7
-                        ' (useTimeStart)バイト目は0か？？「ddddddd」
+                        ' (useTimeStart)バイト目は'0'か
                         If vb_recdata(useTimeStart) = &H30 Then
                             useTimeStart = useTimeStart + 1
                             useTimeDigits = useTimeDigits - 1
@@ -1079,8 +1073,7 @@ Public Class MainForm
     End Sub
     '************************************************************************************
     '*  Subroutine  : btnTimeset_Click
-    '*  ActionName  : 「設定」ボタン（btnTimeset）を消したときの処理
-    '*              : 「設定」ボタン（btnTimeset）を消したときの処理
+    '*  ActionName  : 「設定」ボタン（btnTimeset）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -1104,12 +1097,11 @@ Public Class MainForm
 
     End Sub
 
-    ''' ************************************************************************************
-    '''*  Subroutine  : btnTimeget_Click
-    '''*  ActionName  : 「確認」ボタン（btnTimeget）を消したときの処理
-    '''*              : 「確認」ボタン（btnTimeget）を消したときの処理
-    '''*  Date        : 4/11/01
-    '''*  Argument    :
+    '************************************************************************************
+    '*  Subroutine  : btnTimeget_Click
+    '*  ActionName  : 「確認」ボタン（btnTimeget）を押したときの処理
+    '*  Date        : 4/11/01
+    '*  Argument    :
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Private Sub btnTimeget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTimeget.Click
         ' Reads GT: 12 digits yyMMddHHmmss from offset 3, prefixed with '20', so a device year
@@ -1122,7 +1114,7 @@ Public Class MainForm
         Dim isValidDate As Boolean
         Dim deviceTime As Date
 
-        ' スマートデバイスのシステム時刻を読み込む
+        ' 機器のシステム時刻を読み込む
         resultByte = CmdSendRec(COM_GETTIM, 0)
         If resultByte = 0 Then
             ' 機器の時刻を読み込み、デバイスの時刻をフォームに反映する
@@ -1137,9 +1129,7 @@ Public Class MainForm
             calendar = calendar.Insert(8, " ")
             calendar = calendar.Insert(6, "/")
             calendar = calendar.Insert(4, "/")
-            '' お日時が本当のお日時かどうかをチェック！
-            '４文字と６文字の時刻を挿入してIsDateを呼ぶ
-            '' IsDate でカレンダー上のお日時+時間かどうか確認する？？
+            '' IsDate でカレンダー上の日時かどうかをチェック
             isValidDate = IsDate(calendar)
             If isValidDate Then
                 ' Parsed from the string without separators, which is the form the exact pattern
@@ -1158,8 +1148,7 @@ Public Class MainForm
 
     '************************************************************************************
     '*  Subroutine  : btnCorrect_Click
-    '*  ActionName  : 「設定」ボタン（btnAnalogCorrect）を消したときの処理
-    '*              : 「設定」ボタン（btnAnalogCorrect）を消したときの処理
+    '*  ActionName  : 「設定」ボタン（btnCorrect）を押したときの処理
     '*  Date        : 4/11/01
     '*  Argument    :
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
