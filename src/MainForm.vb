@@ -47,7 +47,7 @@ Public Class MainForm
     ''' </summary>
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim sPortList(9) As String
+        Dim sPortList() As String
         Dim sCmbSelect As String
         Dim portIndex As Integer
         Call ComponentInit()
@@ -57,7 +57,7 @@ Public Class MainForm
 
         sPortList = System.IO.Ports.SerialPort.GetPortNames '' COMポート一覧取得
 
-        ' 流量Ctrl,DAC1-3まで
+        ' 流量Ctrl,DAC1-6まで
         vctrl_dac = New TextBox() {txbDac1CH1, txbDac2CH1, txbDac3CH1, txbDac4CH1, txbDac5CH1, txbDac6CH1, txbDac1CH2, txbDac2CH2, txbDac3CH2, txbDac4CH2, txbDac5CH2, txbDac6CH2}
         ' Both arrays list CH1 points 1-6, then CH2 points 1-6. Reads and writes address them as
         ' point index 0-5 + (channel - 1) × 6, so this order must be kept.
